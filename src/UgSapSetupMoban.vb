@@ -37,7 +37,7 @@ Module UgSapSetupMoban
 
         End Try
 
-        Dim frmSetupMoBan As LansaraUgSapClass.FormUgSetupMoBan = New FormUgSetupMoBan(workPart, dwg02)
+        Using frmSetupMoBan As LansaraUgSapClass.FormUgSetupMoBan = New FormUgSetupMoBan(workPart, dwg02)
         ' Any result other than OK ends without a message.
         Dim xxx As Integer = frmSetupMoBan.ShowDialog()
 
@@ -45,5 +45,6 @@ Module UgSapSetupMoban
             MsgBox(frmSetupMoBan.langname)
             Return
         End If
+        End Using
     End Sub
 End Module

@@ -1,4 +1,4 @@
-' Stand-in for NX, the CAD system that loads SyriRen: only what its Main calls.
+' Stand-in for NX, the CAD system loading SyriRen.
 Public Class Session
     Public Parts As New PartCollection
     Public Shared Function GetSession() As Session
