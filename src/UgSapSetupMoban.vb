@@ -17,14 +17,14 @@ Module UgSapSetupMoban
             Exit Sub
         End If
 
-        Dim dwg02 As NXOpen.Drawings.DrawingSheet = Nothing
+        Dim sheet As NXOpen.Drawings.DrawingSheet = Nothing
         Dim workPart As Part = theSession.Parts.Work
 
         ' Any exception reading the sheet gets the same notice and exit as a missing sheet.
         Try
-            dwg02 = workPart.DrawingSheets.CurrentDrawingSheet
+            sheet = workPart.DrawingSheets.CurrentDrawingSheet
 
-            If dwg02 Is Nothing Then
+            If sheet Is Nothing Then
                 MsgBox("请检查当前激活的工作环境是否为工程图环境或有无图纸!", 64, "提示")
                 Exit Sub
 
@@ -37,7 +37,7 @@ Module UgSapSetupMoban
 
         End Try
 
-        Using frmSetupMoBan As LansaraUgSapClass.FormUgSetupMoBan = New FormUgSetupMoBan(workPart, dwg02)
+        Using frmSetupMoBan As LansaraUgSapClass.FormUgSetupMoBan = New FormUgSetupMoBan(workPart, sheet)
         ' Any result other than OK ends without a message.
         Dim xxx As Integer = frmSetupMoBan.ShowDialog()
 
