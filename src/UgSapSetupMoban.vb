@@ -39,9 +39,7 @@ Module UgSapSetupMoban
 
         Using frmSetupMoBan As LansaraUgSapClass.FormUgSetupMoBan = New FormUgSetupMoBan(workPart, sheet)
         ' Any result other than OK ends without a message.
-        Dim xxx As Integer = frmSetupMoBan.ShowDialog()
-
-        If xxx = DialogResult.OK Then
+        If frmSetupMoBan.ShowDialog() = DialogResult.OK Then
             MsgBox(frmSetupMoBan.langname)
             Return
         End If
